@@ -1049,7 +1049,7 @@ namespace GTA_DIC_7
             if (result == DialogResult.OK)
             {
                 this.FileReader = new StreamReader(this.OpenFileDialog1.FileName);
-                this.TextBox4.Text = Environment.CurrentDirectory + @"\" + this.OpenFileDialog1.FileName;
+                this.TextBox4.Text = this.OpenFileDialog1.FileName.Replace(Environment.CurrentDirectory, "");
                 this.TextBox1.Text = this.FileReader.ReadToEnd();
                 this.FileReader.Close();
                 StreamWriter writer = new StreamWriter(this.OpenFileDialog1.FileName + ".bak", false);
