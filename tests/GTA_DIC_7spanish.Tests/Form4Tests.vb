@@ -1,0 +1,82 @@
+Imports System.IO
+Imports System.Windows.Forms
+Imports Xunit
+
+Namespace GTA_DIC_7spanish
+' Form4 and the Form5 that it opens, in a game folder of the test's own.
+Public Class Form4Tests
+    Implements IDisposable
+
+    Private ReadOnly game As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
+    Private ReadOnly about As New Form4
+
+    Public Sub New()
+        Directory.CreateDirectory(Path.Combine(game, "data"))
+        Environment.CurrentDirectory = game
+        about.Show()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each open As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            open.Dispose()
+        Next
+        Environment.CurrentDirectory = Path.GetTempPath()
+        Directory.Delete(game, True)
+    End Sub
+
+    ' Runs the click and answers the modal dialog that it opens with its AcceptButton; gives the dialog's title.
+    Private Shared Function Answer(ByVal click As Action) As String
+        Dim title As String = Nothing
+        Dim timer As New Timer With {.Interval = 100}
+        AddHandler timer.Tick, Sub()
+                                   Dim dialog As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(open) open.Modal)
+                                   If dialog IsNot Nothing Then
+                                       timer.Stop()
+                                       title = dialog.Text
+                                       CType(dialog.AcceptButton, IButtonControl).PerformClick()
+                                   End If
+                               End Sub
+        timer.Start()
+        click()
+        timer.Dispose()
+        Return title
+    End Function
+
+    Private Function OpenRecoveryMenu() As Form5
+        about.Button1.PerformClick()
+        Return Application.OpenForms.OfType(Of Form5)().Single()
+    End Function
+
+    <Fact>
+    Public Sub ShowsItsAboutText()
+        Assert.Contains("Accessar Menú de Recuperación", about.TextBox1.Text)
+    End Sub
+
+    <Fact>
+    Public Sub RecoveryButtonShowsForm5()
+        Assert.True(OpenRecoveryMenu().Visible)
+    End Sub
+
+    <Fact>
+    Public Sub Form5RestoresEachDataFileFromItsBak()
+        Dim files() As String = {"weapon.dat", "carcols.dat", "carmods.dat", "handling.cfg", "vehicles.ide"}
+        Dim menu As Form5 = OpenRecoveryMenu()
+        Dim buttons() As Button = {menu.Button1, menu.Button2, menu.Button3, menu.Button4, menu.Button5}
+        For i As Integer = 0 To files.Length - 1
+            Dim file As String = Path.Combine(game, "data", files(i))
+            System.IO.File.WriteAllText(file, "editado")
+            System.IO.File.WriteAllText(file & ".bak", "original " & files(i))
+            Assert.Equal("Recuperación", Answer(AddressOf buttons(i).PerformClick))
+            Assert.Equal("original " & files(i), System.IO.File.ReadAllText(file))
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub Form5WithoutBakChangesNothing()
+        Dim file As String = Path.Combine(game, "data", "weapon.dat")
+        System.IO.File.WriteAllText(file, "editado")
+        Assert.Equal("Error.", Answer(AddressOf OpenRecoveryMenu().Button1.PerformClick))
+        Assert.Equal("editado", System.IO.File.ReadAllText(file))
+    End Sub
+End Class
+End Namespace
