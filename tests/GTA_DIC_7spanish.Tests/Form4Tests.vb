@@ -78,5 +78,32 @@ Public Class Form4Tests
         Assert.Equal("Error.", Answer(AddressOf OpenRecoveryMenu().Button1.PerformClick))
         Assert.Equal("editado", System.IO.File.ReadAllText(file))
     End Sub
+
+    <Fact>
+    Public Sub UpdateCheckComparesTheServersVersion()
+        Dim offered As String = Path.Combine(game, "public_html", "update")
+        Directory.CreateDirectory(offered)
+        System.IO.File.WriteAllText(Path.Combine(offered, "newversion.txt"), "1.8")
+        Dim server As Process = Process.Start("/usr/bin/python3", """" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "update-server") & """ """ & game & """")
+        Try
+            For tries As Integer = 1 To 50
+                Try
+                    Using probe As New Net.Sockets.TcpClient("127.0.0.1", 21)
+                    End Using
+                    Exit For
+                Catch ex As Net.Sockets.SocketException
+                    Threading.Thread.Sleep(100)
+                End Try
+            Next
+            Assert.Equal("Update Status", Answer(AddressOf about.Button2.PerformClick))
+            System.IO.File.WriteAllText(Path.Combine(offered, "newversion.txt"), "1.9")
+            Assert.Equal("Update found.", Answer(AddressOf about.Button2.PerformClick))
+            Assert.Equal("1.9", about.RichTextBox3.Text)
+        Finally
+            server.Kill()
+            server.WaitForExit()
+        End Try
+        Assert.Equal("Error.", Answer(AddressOf about.Button2.PerformClick))
+    End Sub
 End Class
 End Namespace
