@@ -63,27 +63,27 @@ Public Class Form4Tests
         Dim menu As Form5 = OpenRecoveryMenu()
         Dim buttons() As Button = {menu.Button1, menu.Button2, menu.Button3, menu.Button4, menu.Button5}
         For i As Integer = 0 To files.Length - 1
-            Dim file As String = Path.Combine(game, "data", files(i))
-            System.IO.File.WriteAllText(file, "editado")
-            System.IO.File.WriteAllText(file & ".bak", "original " & files(i))
+            Dim dataFile As String = Path.Combine(game, "data", files(i))
+            File.WriteAllText(dataFile, "editado")
+            File.WriteAllText(dataFile & ".bak", "original " & files(i))
             Assert.Equal("Recuperación", Answer(AddressOf buttons(i).PerformClick))
-            Assert.Equal("original " & files(i), System.IO.File.ReadAllText(file))
+            Assert.Equal("original " & files(i), File.ReadAllText(dataFile))
         Next
     End Sub
 
     <Fact>
     Public Sub Form5WithoutBakChangesNothing()
-        Dim file As String = Path.Combine(game, "data", "weapon.dat")
-        System.IO.File.WriteAllText(file, "editado")
+        Dim dataFile As String = Path.Combine(game, "data", "weapon.dat")
+        File.WriteAllText(dataFile, "editado")
         Assert.Equal("Error.", Answer(AddressOf OpenRecoveryMenu().Button1.PerformClick))
-        Assert.Equal("editado", System.IO.File.ReadAllText(file))
+        Assert.Equal("editado", File.ReadAllText(dataFile))
     End Sub
 
     <Fact>
     Public Sub UpdateCheckComparesTheServersVersion()
         Dim offered As String = Path.Combine(game, "public_html", "update")
         Directory.CreateDirectory(offered)
-        System.IO.File.WriteAllText(Path.Combine(offered, "newversion.txt"), "1.8")
+        File.WriteAllText(Path.Combine(offered, "newversion.txt"), "1.8")
         Dim server As Process = Process.Start("/usr/bin/python3", """" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "update-server") & """ """ & game & """")
         Try
             For tries As Integer = 1 To 50
@@ -96,7 +96,7 @@ Public Class Form4Tests
                 End Try
             Next
             Assert.Equal("Update Status", Answer(AddressOf about.Button2.PerformClick))
-            System.IO.File.WriteAllText(Path.Combine(offered, "newversion.txt"), "1.9")
+            File.WriteAllText(Path.Combine(offered, "newversion.txt"), "1.9")
             Assert.Equal("Update found.", Answer(AddressOf about.Button2.PerformClick))
             Assert.Equal("1.9", about.RichTextBox3.Text)
         Finally
