@@ -1072,7 +1072,7 @@ namespace GTA_DIC_7
 
         private void Button9_Click(object sender, EventArgs e)
         {
-            StreamWriter writer = new StreamWriter(Environment.CurrentDirectory + this.TextBox4.Text, false);
+            StreamWriter writer = new StreamWriter(Environment.CurrentDirectory + ((Operators.CompareString(this.TextBox4.Text, "", false) == 0) ? @"\untitledwork.txt" : this.TextBox4.Text), false);
             writer.Write(this.TextBox1.Text);
             writer.Close();
         }

@@ -126,9 +126,12 @@ namespace GTA_DIC_7.Tests
         }
 
         [Fact]
-        public void SaprenStromWritesOverTheCurrentFile()
+        public void SaprenStromWritesOverTheCurrentFileOrToUntitledwork()
         {
             form.Show();
+            form.TextBox1.Text = "ohne Datei";
+            form.Button9.PerformClick();
+            Assert.Equal("ohne Datei", File.ReadAllText(Path.Combine(game, "untitledwork.txt")));
             form.Button8.PerformClick();
             form.TextBox1.Text = "neue Fahrzeuge";
             form.Button9.PerformClick();
