@@ -28,7 +28,7 @@ Public Class Form4
         If isconnectionavailable() Then
             Try
                 Dim updatech1 As New Net.WebClient()
-                updatech1.Credentials = New System.Net.NetworkCredential("FTP_USER_PLACEHOLDER", "FTP_PASSWORD_PLACEHOLDER")
+                updatech1.Credentials = New System.Net.NetworkCredential(System.Configuration.ConfigurationManager.AppSettings("UpdateUser"), System.Configuration.ConfigurationManager.AppSettings("UpdatePassword"))
                 RichTextBox3.Text = updatech1.DownloadString("ftp://updates.example/public_html/update/newversion.txt")
                 If RichTextBox3.Text = RichTextBox1.Text Then
                 Else
