@@ -41,7 +41,7 @@ Public Class Form4
                     WebBrowser1.Navigate(downloadme.Text)
                 End If
             Catch ex As Exception
-
+                MsgBox("No se pudo buscar actualizaciónes nuevas. " & ex.Message, MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "Error.")
             End Try
         Else
             MsgBox("No se pudo encontrar actualizaciónes nuevas ya que no se detecto una conexión de internet.", MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "Error.")
