@@ -3,13 +3,11 @@ namespace GTA_DIC_7
     using GTA_DIC_7.My;
     using Microsoft.VisualBasic;
     using Microsoft.VisualBasic.CompilerServices;
-    using Microsoft.VisualBasic.FileIO;
     using System;
     using System.ComponentModel;
     using System.Diagnostics;
     using System.Drawing;
     using System.IO;
-    using System.Resources;
     using System.Runtime.CompilerServices;
     using System.Windows.Forms;
 
