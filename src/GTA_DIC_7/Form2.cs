@@ -1027,7 +1027,7 @@ namespace GTA_DIC_7
         private void Button10_Click(object sender, EventArgs e)
         {
             StreamWriter writer;
-            if (Operators.CompareString(this.TextBox4.Text, "", false) == 0)
+            if (this.TextBox4.Text == "")
             {
                 writer = new StreamWriter(Environment.CurrentDirectory + @"\untitledwork.txt", false);
                 writer.Write(this.TextBox1.Text);
@@ -1035,7 +1035,7 @@ namespace GTA_DIC_7
             }
             else
             {
-                writer = new StreamWriter((Environment.CurrentDirectory + this.TextBox4.Text) + ".bak", false);
+                writer = new StreamWriter(Environment.CurrentDirectory + this.TextBox4.Text + ".bak", false);
                 writer.Write(this.TextBox1.Text);
                 writer.Close();
             }
@@ -1043,8 +1043,7 @@ namespace GTA_DIC_7
 
         private void Button1_Click_1(object sender, EventArgs e)
         {
-            DialogResult result = this.OpenFileDialog1.ShowDialog();
-            if (result == DialogResult.OK)
+            if (this.OpenFileDialog1.ShowDialog() == DialogResult.OK)
             {
                 this.FileReader = new StreamReader(this.OpenFileDialog1.FileName);
                 this.TextBox4.Text = this.OpenFileDialog1.FileName.Replace(Environment.CurrentDirectory, "");
@@ -1058,11 +1057,9 @@ namespace GTA_DIC_7
 
         private void Button2_Click(object sender, EventArgs e)
         {
-            StreamWriter writer;
-            DialogResult result = this.SaveFileDialog1.ShowDialog();
-            if (result == DialogResult.OK)
+            if (this.SaveFileDialog1.ShowDialog() == DialogResult.OK)
             {
-                writer = new StreamWriter(this.SaveFileDialog1.FileName, false);
+                StreamWriter writer = new StreamWriter(this.SaveFileDialog1.FileName, false);
                 writer.Write(this.TextBox1.Text);
                 writer.Close();
             }
@@ -1070,7 +1067,7 @@ namespace GTA_DIC_7
 
         private void Button9_Click(object sender, EventArgs e)
         {
-            StreamWriter writer = new StreamWriter(Environment.CurrentDirectory + ((Operators.CompareString(this.TextBox4.Text, "", false) == 0) ? @"\untitledwork.txt" : this.TextBox4.Text), false);
+            StreamWriter writer = new StreamWriter(Environment.CurrentDirectory + (this.TextBox4.Text == "" ? @"\untitledwork.txt" : this.TextBox4.Text), false);
             writer.Write(this.TextBox1.Text);
             writer.Close();
         }
@@ -1083,7 +1080,7 @@ namespace GTA_DIC_7
 
         private void checkfile_TextChanged(object sender, EventArgs e)
         {
-            if (Operators.CompareString(this.checkfile.Text, "False", false) == 0)
+            if (this.checkfile.Text == "False")
             {
                 Interaction.MsgBox("Editor ist nicht in Haupt-Ordner GTA SA platziert. Einige Funktionen sind deaktiviert.", MsgBoxStyle.Exclamation, "Error");
                 this.Button4.Enabled = false;
