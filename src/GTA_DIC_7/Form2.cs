@@ -896,35 +896,35 @@ namespace GTA_DIC_7
 
         public int SearchText(string textToFind, int startPosition = 0, int endPosition = 0, bool highlightText = true, bool matchCase = false)
         {
-            int num;
+            int index;
             if (endPosition < 1)
             {
                 if (!matchCase)
                 {
                     textToFind = textToFind.ToLower();
-                    num = this.TextBox1.Text.ToLower().IndexOf(textToFind, startPosition, this.TextBox1.Text.Length - startPosition);
+                    index = this.TextBox1.Text.ToLower().IndexOf(textToFind, startPosition, this.TextBox1.Text.Length - startPosition);
                 }
                 else
                 {
-                    num = this.TextBox1.Text.IndexOf(textToFind, startPosition, this.TextBox1.Text.Length - startPosition);
+                    index = this.TextBox1.Text.IndexOf(textToFind, startPosition, this.TextBox1.Text.Length - startPosition);
                 }
             }
             else if (!matchCase)
             {
                 textToFind = textToFind.ToLower();
-                num = this.TextBox1.Text.ToLower().IndexOf(textToFind, startPosition, endPosition);
+                index = this.TextBox1.Text.ToLower().IndexOf(textToFind, startPosition, endPosition);
             }
             else
             {
-                num = this.TextBox1.Text.IndexOf(textToFind, startPosition, endPosition);
+                index = this.TextBox1.Text.IndexOf(textToFind, startPosition, endPosition);
             }
-            if ((num > -1) && highlightText)
+            if (index > -1 && highlightText)
             {
                 this.TextBox1.Focus();
-                this.TextBox1.SelectionStart = num;
+                this.TextBox1.SelectionStart = index;
                 this.TextBox1.SelectionLength = textToFind.Length;
             }
-            return num;
+            return index;
         }
 
         private void Form1_Load(object sender, EventArgs e)
